@@ -211,7 +211,7 @@ Module SyncBase
 
     Public Sub SyncHistoric()
         Using source As NpgsqlConnection = OpenConnection(mSrcServer, mSrcDB), destination As NpgsqlConnection = OpenConnection(mDestServer, mDestDB)
-            ReplaceHistoric(destination, LoadTable(source, "HistoricIndex", "SELECT * FROM HistoricIndex"), LoadTable(source, "HistoricImages", "SELECT * FROM HistoricImages"))
+            ReplaceHistoric(destination, LoadWholeTable(source, "HistoricIndex"), LoadWholeTable(source, "HistoricImages"))
         End Using
     End Sub
 
@@ -244,7 +244,7 @@ Module SyncBase
 
         Dim table As DataTable
         Using source As NpgsqlConnection = OpenConnection(mSrcServer, mSrcDB)
-            table = LoadTable(source, tableName, "SELECT * FROM " & tableName)
+            table = LoadWholeTable(source, tableName)
         End Using
 
         For Each row As DataRow In table.Rows
@@ -320,6 +320,10 @@ Module SyncBase
             adapter.Fill(table)
         End Using
         Return table
+    End Function
+
+    Private Function LoadWholeTable(ByVal connection As NpgsqlConnection, ByVal tableName As String) As DataTable
+        Return LoadTable(connection, tableName, "SELECT * FROM " & tableName)
     End Function
 
     Private Sub InsertRow(ByVal connection As NpgsqlConnection, ByVal tableName As String, ByVal row As DataRow)
