@@ -148,19 +148,18 @@ Module SyncBase
     End Function
 
     ''' <summary>
-    ''' For each document, replaces its rows in each of the tables with those in data.
+    ''' For the documents given, replaces their rows in each of the tables with those in data.
     ''' </summary>
     Private Sub WriteDocuments(ByVal destination As NpgsqlConnection, ByVal data As DataSet, ByVal ids As IEnumerable(Of Integer))
 
-        For Each documentID As Integer In ids
-            For Each table As DataTable In data.Tables
-                Execute(destination, "DELETE FROM " & table.TableName & " WHERE DocumentID = @p0", documentID)
-                For Each row As DataRow In table.Rows.Cast(Of DataRow)().Where(Function(r) CInt(r("DocumentID")) = documentID)
-                    InsertRow(destination, table.TableName, row)
-                    If mCreateThumbnail AndAlso table.TableName = "Images" Then
-                        WriteThumbnail(CStr(row("FileName")))
-                    End If
-                Next
+        Dim documentIDs As New HashSet(Of Integer)(ids)
+        For Each table As DataTable In data.Tables
+            Execute(destination, "DELETE FROM " & table.TableName & " WHERE DocumentID = ANY(@p0)", documentIDs.ToArray())
+            For Each row As DataRow In table.Rows.Cast(Of DataRow)().Where(Function(r) documentIDs.Contains(CInt(r("DocumentID"))))
+                InsertRow(destination, table.TableName, row)
+                If mCreateThumbnail AndAlso table.TableName = "Images" Then
+                    WriteThumbnail(CStr(row("FileName")))
+                End If
             Next
         Next
 
