@@ -70,11 +70,12 @@ Public Class DirectSyncTests
             TestData.Sql(TestData.Destination, "INSERT INTO Parties VALUES (1, 'Grantor', 'Kept')")
 
             data.Click(window.tabDirectSync, window.btnSync)
+            TestData.Sql(TestData.Source, "UPDATE Fees SET Amount = 15")
             data.Click(window.tabDirectSync, window.btnSync)
 
             Assert.Equal({"1|Grantor|Kept"}, TestData.Query(TestData.Destination, "SELECT * FROM Parties"))
             Assert.Equal({"1", "2", "4"}, DocumentIDs())
-            Assert.Equal({"1|Recording|12.50"}, TestData.Query(TestData.Destination, "SELECT * FROM Fees"))
+            Assert.Equal({"1|Recording|15.00"}, TestData.Query(TestData.Destination, "SELECT * FROM Fees"))
         End Using
     End Sub
 
