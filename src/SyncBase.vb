@@ -284,7 +284,7 @@ Module SyncBase
     ''' <summary>
     ''' PostgreSQL through Npgsql; with no user name it logs in as the operating-system user.
     ''' </summary>
-    Private Function OpenConnection(ByVal server As String, ByVal database As String) As NpgsqlConnection
+    Friend Function OpenConnection(ByVal server As String, ByVal database As String) As NpgsqlConnection
         Dim connection As New NpgsqlConnection(String.Format("Host={0};Database={1}", server, database))
         connection.Open()
         Return connection
@@ -301,7 +301,7 @@ Module SyncBase
         Return command
     End Function
 
-    Private Sub Execute(ByVal connection As NpgsqlConnection, ByVal sql As String, ByVal ParamArray values As Object())
+    Friend Sub Execute(ByVal connection As NpgsqlConnection, ByVal sql As String, ByVal ParamArray values As Object())
         Using command As NpgsqlCommand = NewCommand(connection, sql, values)
             command.ExecuteNonQuery()
         End Using
@@ -313,7 +313,7 @@ Module SyncBase
         End Using
     End Function
 
-    Private Function LoadTable(ByVal connection As NpgsqlConnection, ByVal tableName As String, ByVal sql As String, ByVal ParamArray values As Object()) As DataTable
+    Friend Function LoadTable(ByVal connection As NpgsqlConnection, ByVal tableName As String, ByVal sql As String, ByVal ParamArray values As Object()) As DataTable
         Dim table As New DataTable(tableName)
         Using adapter As New NpgsqlDataAdapter(NewCommand(connection, sql, values))
             adapter.Fill(table)

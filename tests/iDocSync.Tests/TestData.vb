@@ -26,8 +26,7 @@ Public Class TestData
 
         NpgsqlConnection.ClearAllPools()
         For Each database As String In {Source, Destination}
-            Using connection As New NpgsqlConnection(ConnectionString("postgres"))
-                connection.Open()
+            Using connection As NpgsqlConnection = OpenConnection(Server, "postgres")
                 Execute(connection, "DROP DATABASE IF EXISTS " & database)
                 Execute(connection, "CREATE DATABASE " & database)
             End Using
@@ -80,8 +79,7 @@ Public Class TestData
     End Sub
 
     Public Shared Sub Sql(ByVal database As String, ByVal text As String, ByVal ParamArray values As Object())
-        Using connection As New NpgsqlConnection(ConnectionString(database))
-            connection.Open()
+        Using connection As NpgsqlConnection = OpenConnection(Server, database)
             Execute(connection, text, values)
         End Using
     End Sub
@@ -90,25 +88,12 @@ Public Class TestData
     ''' The rows of a query, each as its values joined with |.
     ''' </summary>
     Public Shared Function Query(ByVal database As String, ByVal text As String) As String()
-        Dim table As New DataTable
-        Using adapter As New NpgsqlDataAdapter(text, ConnectionString(database))
-            adapter.Fill(table)
+        Dim table As DataTable
+        Using connection As NpgsqlConnection = OpenConnection(Server, database)
+            table = LoadTable(connection, Nothing, text)
         End Using
         Return table.Rows.Cast(Of DataRow)().Select(Function(row) String.Join("|", row.ItemArray)).ToArray()
     End Function
-
-    Private Shared Function ConnectionString(ByVal database As String) As String
-        Return String.Format("Host={0};Database={1}", Server, database)
-    End Function
-
-    Private Shared Sub Execute(ByVal connection As NpgsqlConnection, ByVal text As String, ByVal ParamArray values As Object())
-        Using command As New NpgsqlCommand(text, connection)
-            For index As Integer = 0 To values.Length - 1
-                command.Parameters.AddWithValue("p" & index, values(index))
-            Next
-            command.ExecuteNonQuery()
-        End Using
-    End Sub
 
     Private Sub AnswerMessages(ByVal sender As Object, ByVal e As EventArgs) Handles answerer.Tick
         For Each box As Form In Application.OpenForms.Cast(Of Form)().ToArray()
