@@ -83,15 +83,14 @@ Public Class DirectSyncTests
     Public Sub AFailedSyncIsLoggedBesideTheProgram()
         Using data As New TestData
             Dim window As frmMain = data.Window
-            Dim log As String = Path.Combine(Path.GetDirectoryName(GetType(frmMain).Assembly.Location), "SyncLog.txt")
-            File.Delete(log)
+            File.Delete(TestData.LogFile)
             TestData.Connect(window.sqlDocuPro, TestData.Source)
             TestData.Connect(window.sqliDoc, "idocsync_no_such_database")
 
             data.Click(window.tabDirectSync, window.btnSync)
 
-            Assert.Contains("Exception Occurred", File.ReadAllText(log))
-            Assert.Contains("idocsync_no_such_database", File.ReadAllText(log))
+            Assert.Contains("Exception Occurred", File.ReadAllText(TestData.LogFile))
+            Assert.Contains("idocsync_no_such_database", File.ReadAllText(TestData.LogFile))
             Assert.Empty(DocumentIDs())
         End Using
     End Sub

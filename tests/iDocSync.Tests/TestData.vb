@@ -20,6 +20,8 @@ Public Class TestData
     Public ReadOnly Window As frmMain
     Public Answer As DialogResult = DialogResult.Yes
     Public ReadOnly Messages As New List(Of String)
+    ''' <summary>Where the program logs the errors of a run: SyncLog.txt beside it.</summary>
+    Public Shared ReadOnly LogFile As String = Path.Combine(Path.GetDirectoryName(GetType(frmMain).Assembly.Location), "SyncLog.txt")
     Private WithEvents answerer As New Timer With {.Interval = 50}
 
     Public Sub New()
