@@ -129,8 +129,7 @@ Public Class frmMain
                     mSyncTag = Me.txtSyncSet.Text
                 End If
 
-                ' Only the direct sync catches exceptions and reports them through the log. Export
-                ' and import exceptions propagate from this handler.
+                ' Each run catches its exceptions and reports them through the log.
                 Try
                     Call DoSync(sections)
                 Catch ex As Exception
@@ -156,7 +155,12 @@ Public Class frmMain
                     mSyncTag = Me.txtExportSet.Text
                 End If
 
-                Call DoExport()
+                Try
+                    Call DoExport()
+                Catch ex As Exception
+                    WriteToFullLog(String.Format("Exception Occurred: {0}", ex.ToString))
+                    ErrorOccurred = True
+                End Try
 
             Case "import"
                 Dim isValid As Boolean = True
@@ -189,7 +193,12 @@ Public Class frmMain
                     mCreateThumbnail = Me.chkFileCreateThumbs.Checked
                     mThumbPath = Me.txtImportThumbPath.Text
                     CreateImageRecordsIfImageDoesNotExist = Me.CheckBoxCreateImageRecordsWhenImageDoesntExist.Checked
-                    RetVal = DoImport()
+                    Try
+                        RetVal = DoImport()
+                    Catch ex As Exception
+                        WriteToFullLog(String.Format("Exception Occurred: {0}", ex.ToString))
+                        ErrorOccurred = True
+                    End Try
                 End If
 
         End Select
@@ -260,16 +269,21 @@ Public Class frmMain
         mDestServer = Me.sqliDoc.ServerName
         mDestDB = Me.sqliDoc.DatabaseName
 
-        ' In order to show the progress while writing the historic index to disk, we need to know the count going in
-        _syncTotal = GetHistoricalCount()
-        _currentCount = 0
+        Try
+            ' In order to show the progress while writing the historic index to disk, we need to know the count going in
+            _syncTotal = GetHistoricalCount()
+            _currentCount = 0
 
-        ' SyncHistoric runs only if WarnDelete returns True. Otherwise the button is simply
-        ' re-enabled.
-        If WarnDelete() Then
-            SyncHistoric()
-            MessageBox.Show("Sync completed.", "iDoc Sync", MessageBoxButtons.OK, MessageBoxIcon.Information)
-        End If
+            ' SyncHistoric runs only if WarnDelete returns True. Otherwise the button is simply
+            ' re-enabled.
+            If WarnDelete() Then
+                SyncHistoric()
+                MessageBox.Show("Sync completed.", "iDoc Sync", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End If
+        Catch ex As Exception
+            WriteToFullLog(String.Format("Exception Occurred: {0}", ex.ToString))
+            MessageBox.Show("Error occurred during sync - please check the SyncLog.txt log file for details.", "iDoc Sync", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
 
         SyncHistoricIndexButton.Enabled = True
     End Sub
@@ -281,19 +295,25 @@ Public Class frmMain
         mSrcDB = Me.sqlExportDocuPro.DatabaseName
         mFilePath = Me.txtExportPath.Text
 
-        ' In order to show the progress while writing the historic index to disk, we need to know the count going in
-        _syncTotal = GetHistoricalCount()
-        _currentCount = 0
+        Try
+            ' In order to show the progress while writing the historic index to disk, we need to know the count going in
+            _syncTotal = GetHistoricalCount()
+            _currentCount = 0
 
-        ' The file names are appended to the export path with a backslash. They must match the
-        ' names GetHistoricalFileCount reads on import.
-        WriteHistoricIndex(txtExportPath.Text & "\historic.xml")
+            ' The file names are appended to the export path with a backslash. They must match the
+            ' names GetHistoricalFileCount reads on import.
+            WriteHistoricIndex(txtExportPath.Text & "\historic.xml")
 
-        ' Images are written after the index, in a separate file, both in the same export folder.
-        WriteHistoricImages(txtExportPath.Text & "\historic_images.xml")
+            ' Images are written after the index, in a separate file, both in the same export folder.
+            WriteHistoricImages(txtExportPath.Text & "\historic_images.xml")
+
+            MessageBox.Show("Sync completed.", "iDoc Sync", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Catch ex As Exception
+            WriteToFullLog(String.Format("Exception Occurred: {0}", ex.ToString))
+            MessageBox.Show("Error occurred during sync - please check the SyncLog.txt log file for details.", "iDoc Sync", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
 
         ExportHistoricIndexButton.Enabled = True
-        MessageBox.Show("Sync completed.", "iDoc Sync", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
     Private Sub ImportHistoricIndexButton_Click(sender As Object, e As EventArgs) Handles ImportHistoricIndexButton.Click
@@ -304,15 +324,20 @@ Public Class frmMain
         mFilePath = Me.txtImportPath.Text
         mImagePath = Me.txtImagePath.Text
 
-        ' In order to show the progress while writing the historic index to disk, we need to know the count going in
-        _syncTotal = GetHistoricalFileCount("historic.xml", "historic_images.xml")
-        _currentCount = 0
+        Try
+            ' In order to show the progress while writing the historic index to disk, we need to know the count going in
+            _syncTotal = GetHistoricalFileCount("historic.xml", "historic_images.xml")
+            _currentCount = 0
 
-        ' The import only proceeds after WarnDelete returns True.
-        If WarnDelete() Then
-            ImportHistoric()
-            MessageBox.Show("Sync completed.", "iDoc Sync", MessageBoxButtons.OK, MessageBoxIcon.Information)
-        End If
+            ' The import only proceeds after WarnDelete returns True.
+            If WarnDelete() Then
+                ImportHistoric()
+                MessageBox.Show("Sync completed.", "iDoc Sync", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End If
+        Catch ex As Exception
+            WriteToFullLog(String.Format("Exception Occurred: {0}", ex.ToString))
+            MessageBox.Show("Error occurred during sync - please check the SyncLog.txt log file for details.", "iDoc Sync", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
 
         ImportHistoricIndexButton.Enabled = True
     End Sub

@@ -68,6 +68,28 @@ Public Class FileSyncTests
     End Sub
 
     <Fact>
+    Public Sub AFailedExportOrImportIsLoggedAndTheButtonWorksAgain()
+        Using data As New TestData
+            Dim window As frmMain = data.Window
+            DoExport()
+            File.Delete(TestData.LogFile)
+            TestData.Connect(window.sqlExportDocuPro, TestData.Source)
+            window.txtExportPath.Text = Path.Combine(data.Folder, "missing")
+            data.Click(window.tabExport, window.btnSync)
+            TestData.Connect(window.sqlImportiDoc, "idocsync_no_such_database")
+            window.txtImportPath.Text = data.Folder
+
+            data.Click(window.tabImport, window.btnSync)
+
+            Dim log As String = File.ReadAllText(TestData.LogFile)
+            Assert.Contains("export.xml", log)
+            Assert.Contains("idocsync_no_such_database", log)
+            Assert.True(window.btnSync.Enabled)
+            Assert.Equal({"iDoc Sync", "iDoc Sync"}, data.Messages)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ImportChecksItsFieldsInTurnBeforeImporting()
         Using data As New TestData
             Dim window As frmMain = data.Window

@@ -65,6 +65,31 @@ Public Class HistoricTests
     End Sub
 
     <Fact>
+    Public Sub AFailedHistoricalRunIsLoggedAndItsButtonWorksAgain()
+        Using data As New TestData
+            Dim window As frmMain = data.Window
+            TestData.Connect(window.sqlExportDocuPro, TestData.Source)
+            window.txtExportPath.Text = data.Folder
+            data.Click(window.tabExport, window.ExportHistoricIndexButton)
+            File.Delete(TestData.LogFile)
+
+            window.txtExportPath.Text = Path.Combine(data.Folder, "missing")
+            data.Click(window.tabExport, window.ExportHistoricIndexButton)
+            TestData.Connect(window.sqlDocuPro, "idocsync_no_such_database")
+            data.Click(window.tabDirectSync, window.SyncHistoricIndexButton)
+            TestData.Connect(window.sqlImportiDoc, "idocsync_no_such_database")
+            window.txtImportPath.Text = data.Folder
+            data.Click(window.tabImport, window.ImportHistoricIndexButton)
+
+            Dim log As String = File.ReadAllText(TestData.LogFile)
+            Assert.Contains("historic.xml", log)
+            Assert.Equal(3, Text.RegularExpressions.Regex.Matches(log, "Exception Occurred").Count)
+            Assert.True(window.ExportHistoricIndexButton.Enabled AndAlso window.SyncHistoricIndexButton.Enabled AndAlso window.ImportHistoricIndexButton.Enabled)
+            Assert.Equal(5, data.Messages.Count)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CountsAddTheIndexAndImageRows()
         Using data As New TestData
             Assert.Equal(5, GetHistoricalCount())
