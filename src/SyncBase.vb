@@ -8,9 +8,9 @@ Enum FilterMode
 End Enum
 
 Enum SyncMode
-    [Direct]
-    [Export]
-    [Import]
+    Direct
+    Export
+    Import
 End Enum
 
 ''' <summary>
