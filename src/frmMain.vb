@@ -3,7 +3,7 @@ Imports ZENRATOR.Controls
 
 Public Class frmMain
 
-#Region " Controls "
+#Region " Fields "
 
     Private _syncTotal As Integer = 0
     Private _currentCount As Integer = 0
@@ -208,8 +208,7 @@ Public Class frmMain
         ' RetVal only changes for import, so sync and export always reach this message unless an
         ' error was caught. Minutes are shown unformatted: 90 seconds prints as 1.5.
         If RetVal = Windows.Forms.DialogResult.OK AndAlso Not ErrorOccurred Then
-            Dim CurrentTime As DateTime = Now
-            Dim TimeSpent As TimeSpan = CurrentTime - StartTime
+            Dim TimeSpent As TimeSpan = Now - StartTime
             MessageBox.Show("Sync completed in " & TimeSpent.TotalMinutes & " minutes.", "iDoc Sync", MessageBoxButtons.OK, MessageBoxIcon.Information)
         ElseIf ErrorOccurred Then
             MessageBox.Show("Error occurred during sync - please check the SyncLog.txt log file for details.", "iDoc Sync", MessageBoxButtons.OK, MessageBoxIcon.Information)
